@@ -21,7 +21,7 @@ Namespace JalriBex
         Friend Sub New()
         End Sub
         Friend Sub New(ByVal url As String)
-            _product = url
+            _updateServer = url
         End Sub
         Property Product() As String
             Get

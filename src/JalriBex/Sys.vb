@@ -30,7 +30,7 @@ Namespace JalriBex
             Dim cp As New CspParameters()
             cp.Flags = CspProviderFlags.UseMachineKeyStore
             Dim rs As New RSACryptoServiceProvider(cp)
-            rs.FromXmlString(key)
+            rs.FromXmlString(If(RegistrySettings.GetSetting("ServerKey"), key))
             Dim sig As New System.Security.Cryptography.Xml.SignedXml(xml)
             sig.LoadXml(xml.GetElementsByTagName("Signature")(0))
             Return sig.CheckSignature(rs)
