@@ -43,7 +43,7 @@ Namespace Controls
                 Return _max
             End Get
             Set(ByVal value As Integer)
-                If value > _max Then Exit Property
+                If value < _value Then Exit Property
                 _max = value
                 Invalidate()
             End Set
