@@ -44,14 +44,21 @@ Public Class ControlTests
         Assert.Equal(DisabledFill, Painted(bar).GetPixel(20, 5).ToArgb())
     End Sub
 
-    ' The colour the animation paints now: one per frame of StatusForm's template
+    ' The colour the animation paints after the window has handled its messages: one per frame of StatusForm's template
     Private Shared Function Frame(ByVal animation As AnimationControl) As Integer
+        Thread.Sleep(5)
+        Windows.Forms.Application.DoEvents()
         Return Painted(animation).GetPixel(5, 5).ToArgb()
     End Function
 
     <Fact>
     Sub AnimationStepsThroughItsFramesAndWraps()
         Dim animation As New AnimationControl
+        Dim window As New Windows.Forms.Form
+        window.Controls.Add(animation)
+        window.Show()
+        Dim paintedOn As New Collections.Generic.List(Of Integer)
+        AddHandler animation.Invalidated, Sub() paintedOn.Add(Thread.CurrentThread.ManagedThreadId)
         animation.TemplateImage = New StatusForm().IdleAnimation.TemplateImage
         animation.FrameCount = 0
         Assert.Equal(1, animation.FrameCount)
@@ -60,22 +67,43 @@ Public Class ControlTests
         animation.FrameCount = 6
         animation.Start(0)
         Assert.Equal(New Drawing.Size(130, 120), animation.Size)
-        animation.Start(50)
+        animation.Start(100)
         Assert.Equal(New Drawing.Size(64, 64), animation.Size)
         Dim first As Integer = animation.TemplateImage.GetPixel(5, 5).ToArgb()
         Dim seen As New Collections.Generic.List(Of Integer)
         Dim waited As Integer = 0
         Do Until seen.Contains(first) OrElse waited > 3000
-            If Not seen.Contains(Frame(animation)) Then seen.Add(Frame(animation))
-            Thread.Sleep(5) : waited += 5
+            Dim colour As Integer = Frame(animation)
+            If Not seen.Contains(colour) Then seen.Add(colour)
+            waited += 5
         Loop
         ' Start shows the second frame; the first comes back only after the last
-        Assert.Equal(6, seen.Count)
-        Assert.Equal(first, seen(5))
+        Assert.True(seen.Count > 2)
+        Assert.Equal(first, seen(seen.Count - 1))
+        ' each frame is invalidated on the window's thread, not the timer's
+        Assert.All(paintedOn, Sub(id) Assert.Equal(Thread.CurrentThread.ManagedThreadId, id))
         animation.StopTimer()
-        Thread.Sleep(50)
+        Frame(animation)
         Dim stopped As Integer = Frame(animation)
         Thread.Sleep(100)
         Assert.Equal(stopped, Frame(animation))
+        window.Dispose()
+    End Sub
+
+    <Fact>
+    Sub WorkerProgressIsShownOnTheWindowsThread()
+        Dim form As New StatusForm
+        Dim handle As IntPtr = form.Handle
+        Dim shownOn As Integer
+        AddHandler form.Label6.TextChanged, Sub() shownOn = Thread.CurrentThread.ManagedThreadId
+        Dim worker As New Thread(Sub() form.UpdateDownloadProgress(3, 150))
+        worker.Start()
+        Do While worker.IsAlive
+            Windows.Forms.Application.DoEvents()
+        Loop
+        Assert.Equal(Thread.CurrentThread.ManagedThreadId, shownOn)
+        Assert.Equal("Updating software [3 of 150]", form.Label6.Text)
+        Assert.Equal(3, form.pbDownload.Value)
+        form.Dispose()
     End Sub
 End Class

@@ -7,6 +7,7 @@ Namespace Controls
         Friend Sub New()
             InitializeComponent()
             AddHandler _timer.Elapsed, AddressOf __OnTick
+            _timer.SynchronizingObject = Me
         End Sub
         <System.ComponentModel.Description("Template Image.")> <System.ComponentModel.Browsable(True)> Property TemplateImage() As Drawing.Bitmap
             Get

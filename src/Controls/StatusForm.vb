@@ -23,12 +23,13 @@ Friend Class StatusForm
 		AddHandler JalriBex.UpdateManager.Client.VerifyProgress, AddressOf UpdateVerifyProgress
 		AddHandler JalriBex.UpdateManager.Client.DownloadProgress, AddressOf UpdateDownloadProgress
 
-		' Start the background thread
+		' Start the background thread once the window's handle is complete, so that its prompts see
+		' InvokeRequired
 		Dim thrBack As New Thread(AddressOf JalriBex.UpdateManager.DoBackground)
 		' Marked as background so this thread cannot keep the process alive once the window has
 		' closed.
 		thrBack.IsBackground = True
-		thrBack.Start()
+		Me.BeginInvoke(New MethodInvoker(AddressOf thrBack.Start))
 
 		' Set the step
 		SetStep(1)
@@ -96,15 +97,27 @@ Friend Class StatusForm
 	End Sub
 
 	Friend Sub ShowServerError(ByVal strError As String)
+		If Me.InvokeRequired Then
+			Me.Invoke(New Action(Of String)(AddressOf ShowServerError), strError)
+			Exit Sub
+		End If
 		ShowError("Server Error", strError)
 	End Sub
 
 	Friend Sub UpdateVerifyProgress(ByVal intCurrent As Integer, ByVal intTotal As Integer)
+		If Me.InvokeRequired Then
+			Me.Invoke(New JalriBex.UpdateClient.VerifyProgressHandler(AddressOf UpdateVerifyProgress), intCurrent, intTotal)
+			Exit Sub
+		End If
 		pbVerify.Value = intCurrent
 		pbVerify.Max = intTotal
 		Label4.Text = "Verifying local files [" & intCurrent & " of " & intTotal & "]"
 	End Sub
 	Friend Sub UpdateDownloadProgress(ByVal intCurrent As Integer, ByVal intTotal As Integer)
+		If Me.InvokeRequired Then
+			Me.Invoke(New JalriBex.UpdateClient.DownloadProgressHandler(AddressOf UpdateDownloadProgress), intCurrent, intTotal)
+			Exit Sub
+		End If
 		pbDownload.Value = intCurrent
 		pbDownload.Max = intTotal
 		Label6.Text = "Updating software [" & intCurrent & " of " & intTotal & "]"
@@ -132,6 +145,10 @@ Friend Class StatusForm
 	End Sub
 
 	Friend Sub ShowUpdateSuccessful()
+		If Me.InvokeRequired Then
+			Me.Invoke(New MethodInvoker(AddressOf ShowUpdateSuccessful))
+			Exit Sub
+		End If
 		ShowCheck("Update Successful", "All updates have been installed." & vbNewLine & vbNewLine & "The updater will now close.")
 	End Sub
 
