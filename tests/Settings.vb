@@ -41,9 +41,11 @@ Module Settings
         NewClient.Path = target
     End Function
 
+    ' Where the stand-in keeps a product's file
     Function ServedFile(ByVal product As String, ByVal name As String) As String
         Return Path.Combine(_serverRoot, product, name)
     End Function
+
     Sub ClearSettings()
         Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("Software\Example Vendor\BELBEREL Updater", False)
     End Sub
