@@ -7,8 +7,10 @@ Namespace JalriBex
         ' Store each Name=Value argument as a setting, then run the status window with the stored settings
         Function Main(ByVal args() As String) As Integer
             Dim arg As String
+            Dim split As Integer
             For Each arg In args
-                If arg.IndexOf("="c) > 0 Then RegistrySettings.SetSetting(arg.Substring(0, arg.IndexOf("="c)), arg.Substring(arg.IndexOf("="c) + 1))
+                split = arg.IndexOf("="c)
+                If split > 0 Then RegistrySettings.SetSetting(arg.Substring(0, split), arg.Substring(split + 1))
             Next
             Dim server As String = RegistrySettings.GetSetting("Server")
             If server Is Nothing Then
@@ -19,7 +21,8 @@ Namespace JalriBex
             Client.Product = RegistrySettings.GetSetting("Product")
             Client.Path = RegistrySettings.GetSetting("Path")
             If Client.Path Is Nothing Then Client.Path = Application.StartupPath
-            If RegistrySettings.GetSetting("LicenseKey") IsNot Nothing Then Client.LicenseKey = RegistrySettings.GetSetting("LicenseKey")
+            Dim licenseKey As String = RegistrySettings.GetSetting("LicenseKey")
+            If licenseKey IsNot Nothing Then Client.LicenseKey = licenseKey
             Status = New Controls.StatusForm
             Application.Run(Status)
             If CanClose Then Return 0
