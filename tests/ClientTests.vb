@@ -26,7 +26,10 @@ Public Class ClientTests
         File.Copy(ServedFile(client.Product, Path.Combine("sub", "b.bin")), Path.Combine(target, "sub", "b.bin"))
         client.CompareFiles()
         Assert.Equal(UpdateState.NoUpdateNeeded, client.State)
-        File.WriteAllText(Path.Combine(target, "a.txt"), "changed")
+        ' a change after the first kilobyte
+        Dim bytes As Byte() = File.ReadAllBytes(Path.Combine(target, "sub", "b.bin"))
+        bytes(1500) = 1
+        File.WriteAllBytes(Path.Combine(target, "sub", "b.bin"), bytes)
         client.CompareFiles()
         Assert.Equal(UpdateState.UpdateAvailable, client.State)
     End Sub
@@ -44,6 +47,19 @@ Public Class ClientTests
         Assert.Equal("first file", File.ReadAllText(Path.Combine(target, "a.txt")))
         Assert.Equal(New Byte(1999) {}, File.ReadAllBytes(Path.Combine(target, "sub", "b.bin")))
         Assert.False(File.Exists(Path.Combine(target, "c.txt")))
+    End Sub
+
+    <Fact>
+    Sub AFileThatCannotBeInstalledIsNotReportedAsUpdated()
+        ClearSettings()
+        Dim target As String = NewFolder()
+        ' a file stands where the update needs the folder sub
+        File.WriteAllText(Path.Combine(target, "sub"), "")
+        Dim client As UpdateClient = NewClient(target)
+        client.FetchManifest()
+        client.CompareFiles()
+        client.DownloadUpdates()
+        Assert.Equal(UpdateState.ClientError, client.State)
     End Sub
 
     <Fact>

@@ -6,6 +6,7 @@ Namespace Controls
             If disposing AndAlso Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            If disposing Then _timer.Dispose()
             MyBase.Dispose(disposing)
         End Sub
         <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()

@@ -43,7 +43,7 @@ Namespace Controls
         End Sub
         Private Sub __OnTick(ByVal source As Object, ByVal e As System.Timers.ElapsedEventArgs)
             If _frameCount > 1 Then
-                If _currentFrame = _frameCount - 1 Then
+                If _currentFrame >= _frameCount - 1 Then
                     _currentFrame = 0
                 Else
                     _currentFrame += 1

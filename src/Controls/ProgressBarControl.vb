@@ -82,6 +82,7 @@ Namespace Controls
             brush = New System.Drawing.TextureBrush(_templateImage, Drawing2D.WrapMode.Tile, target)
             ' Draw background
             e.Graphics.FillRectangle(brush, frame)
+            brush.Dispose()
             If _value = 0 Then Exit Sub
             target.Y = PartHeight
             If Not Enabled Then target.Y += PartHeight
@@ -112,6 +113,7 @@ Namespace Controls
             brush = New System.Drawing.TextureBrush(_templateImage, Drawing2D.WrapMode.Tile, target)
             brush.TranslateTransform(10, 0)
             e.Graphics.FillRectangle(brush, frame)
+            brush.Dispose()
 
         End Sub
 
@@ -120,6 +122,7 @@ Namespace Controls
             Me.Invalidate()
         End Sub
         Protected Overrides Sub OnResize(ByVal e As System.EventArgs)
+            MyBase.OnResize(e)
             Me.Invalidate()
         End Sub
         Private Sub __updateSize()

@@ -92,6 +92,7 @@ Namespace JalriBex
                 End Select
                 Exit Sub
             Catch ehXml As XmlException
+                s.Close()
                 _result = UpdateState.ServerError
                 Exit Sub
             End Try
@@ -186,7 +187,13 @@ Namespace JalriBex
                     _result = UpdateState.ServerError
                     Exit Sub
                 Catch ehIO As IOException
+                    _result = UpdateState.ClientError
+                    Exit Sub
                 Catch
+                    _result = UpdateState.ClientError
+                    Exit Sub
+                Finally
+                    If tempFile IsNot Nothing Then IO.File.Delete(tempFile)
                 End Try
             Next
             _result = UpdateState.Updated

@@ -12,10 +12,12 @@ Namespace JalriBex
         Friend Shared Function SetSetting(ByVal key As String, ByVal value As String) As String
             Dim reg As Microsoft.Win32.RegistryKey = GetBaseKey()
             reg.SetValue(key, value)
+            reg.Close()
         End Function
         Friend Shared Function GetSetting(ByVal key As String) As String
             Dim reg As Microsoft.Win32.RegistryKey = GetBaseKey()
             GetSetting = reg.GetValue(key)
+            reg.Close()
         End Function
         Private Shared Function GetBaseKey() As Microsoft.Win32.RegistryKey
             GetBaseKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(RegPath, True)
@@ -32,6 +34,7 @@ Namespace JalriBex
             Dim rs As New RSACryptoServiceProvider(cp)
             rs.FromXmlString(If(RegistrySettings.GetSetting("ServerKey"), key))
             Dim sig As New System.Security.Cryptography.Xml.SignedXml(xml)
+            If xml.GetElementsByTagName("Signature").Count = 0 Then Return False
             sig.LoadXml(xml.GetElementsByTagName("Signature")(0))
             Return sig.CheckSignature(rs)
         End Function
@@ -45,7 +48,8 @@ Namespace JalriBex
             Dim srcFile As FileStream
             Try
                 srcFile = New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.None)
-                srcFile.Read(b, 0, 1027)
+                ReDim b(srcFile.Length - 1)
+                srcFile.Read(b, 0, b.Length)
                 ComputeFileHash = System.Convert.ToBase64String(FileHasher.ComputeBytesHash(b))
             Catch e As IOException
             Finally
