@@ -37,7 +37,7 @@ Namespace Controls
             If _frameCount <= 1 Then Exit Sub
             If _timer.Enabled Then StopTimer()
             _currentFrame = 1
-            __draw()
+            __updateSize()
             _timer.Interval = speed
             _timer.Start()
         End Sub
@@ -51,7 +51,7 @@ Namespace Controls
             End If
             Invalidate()
         End Sub
-        Private Sub __draw()
+        Private Sub __updateSize()
             If _templateImage Is Nothing Then Exit Sub
             Me.Height = _templateImage.Height / _frameCount
             Me.Width = _templateImage.Width
