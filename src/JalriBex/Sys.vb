@@ -43,8 +43,7 @@ Namespace JalriBex
         Private Sub New()
         End Sub
         Friend Shared Function ComputeFileHash(ByVal path As String) As String
-            Dim b(1027) As Byte
-            Dim size As Long = 1027
+            Dim b() As Byte
             Dim srcFile As FileStream
             Try
                 srcFile = New FileStream(path, FileMode.Open, FileAccess.Read, FileShare.None)
