@@ -25,5 +25,7 @@ Public Class StartTests
         Assert.Equal("Server Error", UpdateManager.Status.lblTitle.Text)
         Assert.False(UpdateManager.CanClose)
         Assert.Equal(1, result)
+        ' leave no licence key behind for later runs
+        ClearSettings()
     End Sub
 End Class
